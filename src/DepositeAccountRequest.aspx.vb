@@ -102,16 +102,15 @@ Public Class DepositeAccountRequest
                 dsCheckingAccounts = objRequestClient.GetCheckingAccounts(SessionHelper.User.UserId, uxCurrencyType.SelectedValue)
                 objRequestClient.Close()
 
-                ' When there are no checking accounts, the list is reset to a single "select" item
-                ' at index 0. Validation for type 75 then rejects it.
+                ' The list is reset to a single "select" item at index 0, and the accounts of this
+                ' currency, if any, are appended after it. Validation for type 75 rejects "select".
+                uxLinkCheckingAccount.Items.Clear()
+                uxLinkCheckingAccount.Items.Add(New System.Web.UI.WebControls.ListItem("select", 0))
                 If dsCheckingAccounts.Tables.Count > 0 AndAlso dsCheckingAccounts.Tables(0).Rows.Count > 0 Then
                     uxLinkCheckingAccount.DataSource = dsCheckingAccounts
                     uxLinkCheckingAccount.DataTextField = "AccountNumber"
                     uxLinkCheckingAccount.DataValueField = "AccountID"
                     uxLinkCheckingAccount.DataBind()
-                Else
-                    uxLinkCheckingAccount.Items.Clear()
-                    uxLinkCheckingAccount.Items.Add(New System.Web.UI.WebControls.ListItem("select", 0))
                 End If
             Else
                 MessageBox.Show("Please select Currency Type.")
