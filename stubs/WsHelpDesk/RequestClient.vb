@@ -7,29 +7,34 @@ Namespace MelleLio.WsHelpDesk.Proxy
 
     Public Class RequestClient
 
-        Private Shared ReadOnly Requests As New DataTable("DepositeRequest")
         Private Shared ReadOnly Data As DataSet = LoadData()
+        Private Shared ReadOnly Requests As DataTable = NewRequestsTable()
 
         Private Shared Function LoadData() As DataSet
             Dim ds As New DataSet()
             Using stream = GetType(RequestClient).Assembly.GetManifestResourceStream("HelpDesk.xml")
                 ds.ReadXml(stream)
             End Using
-            Requests.Columns.Add("RequestId", GetType(Integer))
-            Requests.Columns.Add("LoginId", GetType(Integer))
-            Requests.Columns.Add("OrgElementId", GetType(Integer))
-            Requests.Columns.Add("DepositeTypeId", GetType(Integer))
-            Requests.Columns.Add("CurrencyId", GetType(Integer))
-            Requests.Columns.Add("StatementFrequencyId", GetType(Integer))
-            Requests.Columns.Add("ChequeBookRequired", GetType(Short))
-            Requests.Columns.Add("Remarks", GetType(String))
-            Requests.Columns.Add("DepositAmount", GetType(Double))
-            Requests.Columns.Add("PeriodInMonths", GetType(Integer))
-            Requests.Columns.Add("LinkAccountId", GetType(Integer))
-            Requests.Columns.Add("LinkAccountNumber", GetType(String))
-            Requests.Columns.Add("RequestDate", GetType(Date))
-            Requests.Columns.Add("AccountId", GetType(Integer))
             Return ds
+        End Function
+
+        Private Shared Function NewRequestsTable() As DataTable
+            Dim table As New DataTable("DepositeRequest")
+            table.Columns.Add("RequestId", GetType(Integer))
+            table.Columns.Add("LoginId", GetType(Integer))
+            table.Columns.Add("OrgElementId", GetType(Integer))
+            table.Columns.Add("DepositeTypeId", GetType(Integer))
+            table.Columns.Add("CurrencyId", GetType(Integer))
+            table.Columns.Add("StatementFrequencyId", GetType(Integer))
+            table.Columns.Add("ChequeBookRequired", GetType(Short))
+            table.Columns.Add("Remarks", GetType(String))
+            table.Columns.Add("DepositAmount", GetType(Double))
+            table.Columns.Add("PeriodInMonths", GetType(Integer))
+            table.Columns.Add("LinkAccountId", GetType(Integer))
+            table.Columns.Add("LinkAccountNumber", GetType(String))
+            table.Columns.Add("RequestDate", GetType(Date))
+            table.Columns.Add("AccountId", GetType(Integer))
+            Return table
         End Function
 
         Public Sub Close()

@@ -57,16 +57,20 @@ Public Class Browser
         Html = response.Content.ReadAsStringAsync().Result
     End Sub
 
+    Private Function ListMarkup(list As String) As Match
+        Return Regex.Match(Html, "<select name=""" & Regex.Escape(Prefix & list) & """.*?</select>", RegexOptions.Singleline)
+    End Function
+
     ''' <summary>The texts of a list's entries, or Nothing when the list is not rendered.</summary>
     Public Function Options(list As String) As String()
-        Dim m As Match = Regex.Match(Html, "<select name=""" & Regex.Escape(Prefix & list) & """.*?</select>", RegexOptions.Singleline)
+        Dim m As Match = ListMarkup(list)
         If Not m.Success Then Return Nothing
         Return Regex.Matches(m.Value, "<option[^>]*>([^<]*)</option>").Cast(Of Match)().Select(Function(o) o.Groups(1).Value).ToArray()
     End Function
 
     ''' <summary>The value of a list's selected entry: the first entry when none is marked.</summary>
     Public Function Selected(list As String) As String
-        Dim m As Match = Regex.Match(Html, "<select name=""" & Regex.Escape(Prefix & list) & """.*?</select>", RegexOptions.Singleline)
+        Dim m As Match = ListMarkup(list)
         Dim chosen As Match = Regex.Match(m.Value, "<option selected=""selected"" value=""([^""]*)""")
         If chosen.Success Then Return chosen.Groups(1).Value
         Return Regex.Match(m.Value, "<option value=""([^""]*)""").Groups(1).Value

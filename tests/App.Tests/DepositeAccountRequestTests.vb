@@ -26,13 +26,14 @@ Public Class DepositeAccountRequestTests
     <Fact>
     Public Sub ChooseADepositTypeShowsItsRows()
         Dim page As New Browser("101")
+        Dim rows As String() = {"uxLinkCheckingAccount", "uxPeriodInMonths", "uxDepositAmount", "uxAccStatementFrequency", "uxChequeBookrequired"}
 
         page.Choose("uxDepositeType", "75")
-        Assert.Equal({True, True, True, False, False}, {"uxLinkCheckingAccount", "uxPeriodInMonths", "uxDepositAmount", "uxAccStatementFrequency", "uxChequeBookrequired"}.Select(AddressOf page.Rendered))
+        Assert.Equal({True, True, True, False, False}, rows.Select(AddressOf page.Rendered))
         page.Choose("uxDepositeType", "78")
-        Assert.Equal({False, False, False, True, True}, {"uxLinkCheckingAccount", "uxPeriodInMonths", "uxDepositAmount", "uxAccStatementFrequency", "uxChequeBookrequired"}.Select(AddressOf page.Rendered))
+        Assert.Equal({False, False, False, True, True}, rows.Select(AddressOf page.Rendered))
         page.Choose("uxDepositeType", "80")
-        Assert.Equal({False, False, False, False, False}, {"uxLinkCheckingAccount", "uxPeriodInMonths", "uxDepositAmount", "uxAccStatementFrequency", "uxChequeBookrequired"}.Select(AddressOf page.Rendered))
+        Assert.Equal({False, False, False, False, False}, rows.Select(AddressOf page.Rendered))
     End Sub
 
     <Fact>
