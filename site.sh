@@ -44,7 +44,7 @@ echo "The site: $site/SignIn.ashx?UserId=101&CustomerId=1&AccountId=9001&OrgElem
 if [ "${1:-}" = test ]; then
     # The first request compiles the master page and the theme, so it may take long.
     for i in $(seq 120); do
-        curl -fs -o /dev/null "$site/SignIn.ashx?UserId=101&CustomerId=1&AccountId=1&OrgElementId=1" && break
+        curl -fsL -o /dev/null "$site/SignIn.ashx?UserId=101&CustomerId=1&AccountId=1&OrgElementId=1" && break
         sleep 1
     done
     SITE_URL=$site dotnet test tests/App.Tests/App.Tests.vbproj
