@@ -145,9 +145,10 @@ Public Class DepositeAccountRequest
                 AccountId = Convert.ToInt32(AccountNumber)
 
                 Dim objRequestClient As New MelleLio.WsHelpDesk.Proxy.RequestClient
-                ' Val reads only the leading number. Val("12abc") gives 12 and Val("abc") gives 0.
-                ' The cheque book flag is sent as 1 or 0.
-                Dim i As Integer = objRequestClient.SaveDepositeRequest(iLoginid, SessionHelper.SelectedAccountOrgElementId, uxDepositeType.SelectedValue, uxCurrencyType.SelectedValue, uxAccStatementFrequency.SelectedValue, CType(IIf(uxChequeBookrequired.Checked, 1, 0), Short), uxRemarks.Text, Val(uxDepositAmount.Text), Val(uxPeriodInMonths.Text), uxLinkCheckingAccount.SelectedValue, uxLinkCheckingAccount.SelectedItem.Text, Date.Now, AccountId)
+                ' The amount is read in the page's culture, separators included: one that is not a
+                ' number is caught and shown as a message, and nothing is sent. Val reads only the
+                ' leading number of the period. The cheque book flag is sent as 1 or 0.
+                Dim i As Integer = objRequestClient.SaveDepositeRequest(iLoginid, SessionHelper.SelectedAccountOrgElementId, uxDepositeType.SelectedValue, uxCurrencyType.SelectedValue, uxAccStatementFrequency.SelectedValue, CType(IIf(uxChequeBookrequired.Checked, 1, 0), Short), uxRemarks.Text, Double.Parse(uxDepositAmount.Text, System.Globalization.NumberStyles.Number), Val(uxPeriodInMonths.Text), uxLinkCheckingAccount.SelectedValue, uxLinkCheckingAccount.SelectedItem.Text, Date.Now, AccountId)
                 objRequestClient.Close()
                 ' A positive result is the new request number. Zero or less means a request is
                 ' already in process.
