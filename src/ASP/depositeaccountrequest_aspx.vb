@@ -99,8 +99,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub BuildDepositeTypeItems(items As ListItemCollection)
-            Dim item As ListItem = BuildDepositeTypeSelectItem()
-            items.Add(item)
+            items.Add(BuildDepositeTypeSelectItem())
         End Sub
 
         <DebuggerNonUserCode>
@@ -147,8 +146,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub BuildCurrencyTypeItems(items As ListItemCollection)
-            Dim item As ListItem = BuildCurrencyTypeSelectItem()
-            items.Add(item)
+            items.Add(BuildCurrencyTypeSelectItem())
         End Sub
 
         <DebuggerNonUserCode>
@@ -185,8 +183,7 @@ Namespace ASP
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: left; width: 250px")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim literalCtrl As Literal = BuildLiteral2()
-            parser.AddParsedSubObject(literalCtrl)
+            parser.AddParsedSubObject(BuildLiteral2())
             parser.AddParsedSubObject(New LiteralControl("<span style=""color: red"">*</span>" & vbCrLf & "                                "))
             Return cell
         End Function
@@ -202,8 +199,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub BuildAccFreqItems(items As ListItemCollection)
-            Dim item As ListItem = BuildAccFreqSelectItem()
-            items.Add(item)
+            items.Add(BuildAccFreqSelectItem())
         End Sub
 
         <DebuggerNonUserCode>
@@ -229,18 +225,15 @@ Namespace ASP
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: left")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim listCtrl As DropDownList = BuildUxAccStatementFrequency()
-            parser.AddParsedSubObject(listCtrl)
+            parser.AddParsedSubObject(BuildUxAccStatementFrequency())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
             Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Sub BuildAccFreqCells(cells As HtmlTableCellCollection)
-            Dim labelCell As HtmlTableCell = BuildAccFreqLabelCell()
-            cells.Add(labelCell)
-            Dim valueCell As HtmlTableCell = BuildAccFreqValueCell()
-            cells.Add(valueCell)
+            cells.Add(BuildAccFreqLabelCell())
+            cells.Add(BuildAccFreqValueCell())
         End Sub
 
         <DebuggerNonUserCode>
@@ -274,8 +267,7 @@ Namespace ASP
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: left; width: 250px")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim literalCtrl As Literal = BuildLiteral5()
-            parser.AddParsedSubObject(literalCtrl)
+            parser.AddParsedSubObject(BuildLiteral5())
             parser.AddParsedSubObject(New LiteralControl("<span style=""color: red"">*</span>" & vbCrLf & "                                "))
             Return cell
         End Function
@@ -291,8 +283,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub BuildLinkAccItems(items As ListItemCollection)
-            Dim item As ListItem = BuildLinkAccSelectItem()
-            items.Add(item)
+            items.Add(BuildLinkAccSelectItem())
         End Sub
 
         <DebuggerNonUserCode>
@@ -318,18 +309,15 @@ Namespace ASP
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: left")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim listCtrl As DropDownList = BuildUxLinkCheckingAccount()
-            parser.AddParsedSubObject(listCtrl)
+            parser.AddParsedSubObject(BuildUxLinkCheckingAccount())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
             Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Sub BuildLinkAccCells(cells As HtmlTableCellCollection)
-            Dim labelCell As HtmlTableCell = BuildLinkAccLabelCell()
-            cells.Add(labelCell)
-            Dim valueCell As HtmlTableCell = BuildLinkAccValueCell()
-            cells.Add(valueCell)
+            cells.Add(BuildLinkAccLabelCell())
+            cells.Add(BuildLinkAccValueCell())
         End Sub
 
         <DebuggerNonUserCode>
@@ -371,18 +359,15 @@ Namespace ASP
             Dim cell As New HtmlTableCell("td")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim textCtrl As TextBox = BuildUxPeriodInMonths()
-            parser.AddParsedSubObject(textCtrl)
+            parser.AddParsedSubObject(BuildUxPeriodInMonths())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
             Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Sub BuildPeriodCells(cells As HtmlTableCellCollection)
-            Dim labelCell As HtmlTableCell = BuildPeriodLabelCell()
-            cells.Add(labelCell)
-            Dim valueCell As HtmlTableCell = BuildPeriodValueCell()
-            cells.Add(valueCell)
+            cells.Add(BuildPeriodLabelCell())
+            cells.Add(BuildPeriodValueCell())
         End Sub
 
         <DebuggerNonUserCode>
@@ -424,18 +409,15 @@ Namespace ASP
             Dim cell As New HtmlTableCell("td")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim textCtrl As TextBox = BuildUxDepositAmount()
-            parser.AddParsedSubObject(textCtrl)
+            parser.AddParsedSubObject(BuildUxDepositAmount())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
             Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Sub BuildDepAmountCells(cells As HtmlTableCellCollection)
-            Dim labelCell As HtmlTableCell = BuildDepAmountLabelCell()
-            cells.Add(labelCell)
-            Dim valueCell As HtmlTableCell = BuildDepAmountValueCell()
-            cells.Add(valueCell)
+            cells.Add(BuildDepAmountLabelCell())
+            cells.Add(BuildDepAmountValueCell())
         End Sub
 
         <DebuggerNonUserCode>
@@ -497,16 +479,14 @@ Namespace ASP
             CType(cell, IAttributeAccessor).SetAttribute("style", "text-align: left; width: 200px")
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
-            Dim checkCtrl As CheckBox = BuildUxChequeBookrequired()
-            parser.AddParsedSubObject(checkCtrl)
+            parser.AddParsedSubObject(BuildUxChequeBookrequired())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
             Return cell
         End Function
 
         <DebuggerNonUserCode>
         Private Sub BuildChequebookCells(cells As HtmlTableCellCollection)
-            Dim cell As HtmlTableCell = BuildChequebookCell()
-            cells.Add(cell)
+            cells.Add(BuildChequebookCell())
         End Sub
 
         <DebuggerNonUserCode>
