@@ -131,7 +131,7 @@ Public Class DepositeAccountRequest
         Try
             Dim AccountNumber As String
             Dim AccountId As Integer
-            If ValidateLoanDetails() Then
+            If ValidateDepositDetails() Then
                 Dim CustomerId As String
                 ' Both session values must be set and numeric. Otherwise the exception is caught
                 ' and shown as a message, and nothing is sent.
@@ -148,12 +148,12 @@ Public Class DepositeAccountRequest
                 ' The amount is read in the page's culture, separators included: one that is not a
                 ' number is caught and shown as a message, and nothing is sent. Val reads only the
                 ' leading number of the period. The cheque book flag is sent as 1 or 0.
-                Dim i As Integer = objRequestClient.SaveDepositeRequest(iLoginid, SessionHelper.SelectedAccountOrgElementId, uxDepositeType.SelectedValue, uxCurrencyType.SelectedValue, uxAccStatementFrequency.SelectedValue, CType(IIf(uxChequeBookrequired.Checked, 1, 0), Short), uxRemarks.Text, Double.Parse(uxDepositAmount.Text, System.Globalization.NumberStyles.Number), Val(uxPeriodInMonths.Text), uxLinkCheckingAccount.SelectedValue, uxLinkCheckingAccount.SelectedItem.Text, Date.Now, AccountId)
+                Dim RequestId As Integer = objRequestClient.SaveDepositeRequest(iLoginid, SessionHelper.SelectedAccountOrgElementId, uxDepositeType.SelectedValue, uxCurrencyType.SelectedValue, uxAccStatementFrequency.SelectedValue, CType(IIf(uxChequeBookrequired.Checked, 1, 0), Short), uxRemarks.Text, Double.Parse(uxDepositAmount.Text, System.Globalization.NumberStyles.Number), Val(uxPeriodInMonths.Text), uxLinkCheckingAccount.SelectedValue, uxLinkCheckingAccount.SelectedItem.Text, Date.Now, AccountId)
                 objRequestClient.Close()
                 ' A positive result is the new request number. Zero or less means a request is
                 ' already in process.
-                If i > 0 Then
-                    MessageBox.Show("Application Accepted Successfully and your Request Id is " & Convert.ToString(i) & " ")
+                If RequestId > 0 Then
+                    MessageBox.Show("Application Accepted Successfully and your Request Id is " & Convert.ToString(RequestId) & " ")
                 Else
                     MessageBox.Show("Deposit Account Request already in process.")
                 End If
@@ -167,7 +167,7 @@ Public Class DepositeAccountRequest
         End Try
     End Sub
 
-    Private Function ValidateLoanDetails() As Boolean
+    Private Function ValidateDepositDetails() As Boolean
         ' Index 0 counts as no selection, so the first row of each bound list acts as its
         ' placeholder.
         If uxDepositeType.SelectedIndex = 0 Then
